@@ -1,6 +1,10 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
+    Dim TTicks, Dticks As Integer
+    Dim eogbb, eosbb As Boolean
+    Dim eogcnt, eoscnt As Integer
+
     ''' <summary>
     ''' Paints the form from slot 0 and panels gui1 to gui131 from slots 1 to 131 of the colour row
     ''' chosen by vlay, so call it again whenever vlay changes. Every red, green and blue entry must
@@ -147,7 +151,7 @@ Partial Public Class Form1
     ''' Steps run in a fixed order. The boot switch comes first, so the foul and outline code in the
     ''' same tick already uses the new layout's vlay and flags.
     ''' </summary>
-    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer1.Tick
         Dim cntr As Integer
         TTicks += 1
         Dticks += 1
@@ -286,7 +290,7 @@ Partial Public Class Form1
     ''' End stops the program at once: no form closing events run and no Dispose is called, so a
     ''' pending autosave countdown is dropped without saving.
     ''' </summary>
-    Private Sub Gui153_Click(sender As Object, e As EventArgs)
+    Private Sub Gui153_Click(sender As Object, e As EventArgs) Handles gui153.Click
         End
     End Sub
 
@@ -294,7 +298,7 @@ Partial Public Class Form1
     ''' Same immediate stop as the other button. A layout not yet saved by the autosave countdown is
     ''' lost.
     ''' </summary>
-    Private Sub Gui154_Click(sender As Object, e As EventArgs)
+    Private Sub Gui154_Click(sender As Object, e As EventArgs) Handles gui154.Click
         End
     End Sub
 

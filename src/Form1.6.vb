@@ -153,7 +153,7 @@ Partial Public Class Form1
     End Sub
 
     Public Sub Save_locx()
-        filename = "Gui_locX.txt"
+        filename = "Gui_Locx.txt"
         FileNum = FreeFile()
         FileOpen(FileNum, filename, OpenMode.Output)
         For dd = 0 To 9
@@ -164,7 +164,7 @@ Partial Public Class Form1
         FileClose(FileNum)
     End Sub
     Public Sub Save_locy()
-        filename = "Gui_locY.txt"
+        filename = "Gui_Locy.txt"
         FileNum = FreeFile()
         FileOpen(FileNum, filename, OpenMode.Output)
         For dd = 0 To 9
@@ -175,7 +175,7 @@ Partial Public Class Form1
         FileClose(FileNum)
     End Sub
     Public Sub Save_sizex()
-        filename = "Gui_sizeX.txt"
+        filename = "Gui_sizex.txt"
         FileNum = FreeFile()
         FileOpen(FileNum, filename, OpenMode.Output)
         For dd = 0 To 9
@@ -186,7 +186,7 @@ Partial Public Class Form1
         FileClose(FileNum)
     End Sub
     Public Sub Save_sizey()
-        filename = "Gui_sizeY.txt"
+        filename = "Gui_sizey.txt"
         FileNum = FreeFile()
         FileOpen(FileNum, filename, OpenMode.Output)
         For dd = 0 To 9
@@ -197,7 +197,7 @@ Partial Public Class Form1
         FileClose(FileNum)
     End Sub
     Public Sub Save_boarder()
-        filename = "Gui_boarder.txt"
+        filename = "gui_boarder.txt"
         FileNum = FreeFile()
         FileOpen(FileNum, filename, OpenMode.Output)
         For dd = 0 To 9
@@ -208,7 +208,7 @@ Partial Public Class Form1
         FileClose(FileNum)
     End Sub
     Public Sub Save_vis()
-        filename = "Gui_vis.txt"
+        filename = "gui_vis.txt"
         FileNum = FreeFile()
         FileOpen(FileNum, filename, OpenMode.Output)
         For dd = 0 To 9
@@ -220,7 +220,7 @@ Partial Public Class Form1
         FileClose(FileNum)
     End Sub
     Public Sub Save_fontSize()
-        filename = "Gui_FontSize.txt"
+        filename = "gui_FontSize.txt"
         FileNum = FreeFile()
         FileOpen(FileNum, filename, OpenMode.Output)
         For dd = 0 To 9
@@ -232,7 +232,7 @@ Partial Public Class Form1
     End Sub
 
     Public Sub Save_fontname()
-        filename = "Gui_FontName.txt"
+        filename = "gui_FontName.txt"
         FileNum = FreeFile()
         FileOpen(FileNum, filename, OpenMode.Output)
         For dd = 0 To 9
@@ -243,7 +243,7 @@ Partial Public Class Form1
         FileClose(FileNum)
     End Sub
     Public Sub Save_fonttype()
-        filename = "Gui_FontType.txt"
+        filename = "gui_FontType.txt"
         FileNum = FreeFile()
         FileOpen(FileNum, filename, OpenMode.Output)
         For dd = 0 To 9
@@ -255,7 +255,7 @@ Partial Public Class Form1
     End Sub
 
     Public Sub Save_textfonts()
-        filename = "textfonts.txt"
+        filename = "TextFonts.txt"
         FileNum = FreeFile()
         FileOpen(FileNum, filename, OpenMode.Output)
         ' Always writes 40 lines for indices 1 to 40; index 0 is never written. SetUpFonts fills

@@ -6,6 +6,8 @@ Imports System.String
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
+    Dim frcolr, bkcolr As Integer
+
     ''' <summary>
     ''' Fills the shared palette. Each index holds one colour split across colred, colgreen and
     ''' colblue, and only entries 0 to 19 get values here. Controls store palette indices rather

@@ -43,8 +43,8 @@ Partial Public Class Form1
     Dim gui_fontNum(10, GUI_Last) As Integer
     Dim gui_recthick(10, GUI_Last) As Integer
     Dim gui_showtext(10, 14) As String
-    Dim OnCourtA(13) As Integer
-    Dim OnCourtB(13) As Integer
+    Dim OnCourtA(13) As String
+    Dim OnCourtB(13) As String
     Dim APlayerColr(10, 2) As Integer
     Dim BPlayerColr(10, 2) As Integer
 
@@ -71,6 +71,10 @@ Partial Public Class Form1
     Dim colred(20) As Integer
     Dim colgreen(20) As Integer
     Dim colblue(20) As Integer
+    Dim ScoreA As String
+    Dim ScoreB As String
+    Dim SC1, SC2, sc3 As Integer
+    Dim EOGT, EOST As Boolean
 
     ''' <summary>
     ''' Fires on a serial worker thread. Invoke runs DoUpdate on the UI thread so the handlers can
