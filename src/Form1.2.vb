@@ -64,7 +64,7 @@ Partial Public Class Form1
             Dim txstring As String = ""
             Do
                 inbyte = SerialPort1.ReadByte()
-                If inbyte <> 19 Then
+                If inbyte <> 19 And inbyte <> 13 Then
                     txstring = txstring & Chr(inbyte)
                 End If
             Loop Until inbyte = 13
@@ -239,7 +239,7 @@ Partial Public Class Form1
             TeamAName = ""
             Do
                 inbyte = SerialPort1.ReadByte()
-                If inbyte <> 19 Then
+                If inbyte <> 19 And inbyte <> 13 Then
                     TeamAName = TeamAName & Chr(inbyte)
                 End If
             Loop Until inbyte = 13
@@ -256,7 +256,7 @@ Partial Public Class Form1
             TeamBName = ""
             Do
                 inbyte = SerialPort1.ReadByte()
-                If inbyte <> 19 Then
+                If inbyte <> 19 And inbyte <> 13 Then
                     TeamBName = TeamBName & Chr(inbyte)
                 End If
             Loop Until inbyte = 13

@@ -237,6 +237,7 @@ Partial Public Class Form1
     End Sub
 
     Sub Rectangle()
+        val5 = gui_recthick(vlay, val1)
         If val4 = 28 Then val5 = val3
         If val4 = 25 Then val5 -= 1
         If val4 = 26 Then val5 += 1

@@ -450,9 +450,7 @@ lverr:
         If (Status And 4) <> 0 Then
             ScoreB = "1"
         Else
-            ' Unlike team A's single space, a score without hundreds gets three leading spaces
-            ' here.
-            ScoreB = "   "
+            ScoreB = " "
         End If
         inbyte = SerialPort1.ReadByte
         ScoreB &= Chr(inbyte)
