@@ -41,6 +41,7 @@ Public Class Scoreboard
         File.Delete("COM3")
         File.Delete("console")
         _socat = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=COM3 pty,raw,echo=0,link=console") With {.UseShellExecute = False})
+        AddHandler AppDomain.CurrentDomain.ProcessExit, AddressOf EndConsole
         For i As Integer = 1 To 100
             If File.Exists("COM3") AndAlso File.Exists("console") Then Exit For
             Thread.Sleep(50)
@@ -90,6 +91,11 @@ Public Class Scoreboard
         Command(n, 131, AscW("A"), value)
     End Sub
 
+    ''' <summary>A click on one of the form's controls.</summary>
+    Public Sub ClickOn(control As Control)
+        InvokeOnClick(control, EventArgs.Empty)
+    End Sub
+
     ''' <summary>Timer1 ticks count times.</summary>
     Public Sub Tick(Optional count As Integer = 1)
         Dim onTick As MethodInfo = GetType(System.Windows.Forms.Timer).GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance)
@@ -111,12 +117,18 @@ Public Class Scoreboard
         Return got.ToArray()
     End Function
 
+    ''' <summary>Ends socat, also when the program's End ends the process.</summary>
+    Private Sub EndConsole(sender As Object, e As EventArgs)
+        If Not _socat.HasExited Then _socat.Kill()
+        _socat.WaitForExit()
+    End Sub
+
     Protected Overrides Sub Dispose(disposing As Boolean)
         MyBase.Dispose(disposing)
         If disposing Then
             _console.Dispose()
-            If Not _socat.HasExited Then _socat.Kill()
-            _socat.WaitForExit()
+            EndConsole(Me, EventArgs.Empty)
+            RemoveHandler AppDomain.CurrentDomain.ProcessExit, AddressOf EndConsole
         End If
     End Sub
 End Class
