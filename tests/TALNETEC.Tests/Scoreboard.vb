@@ -31,6 +31,13 @@ Public Class Scoreboard
         File.WriteAllLines(Path.Combine(folder, fileName), lines)
     End Sub
 
+    ''' <summary>Writes a blank JPEG picture of the given size.</summary>
+    Public Shared Sub SavePicture(fileName As String, width As Integer, height As Integer)
+        Using picture As New Bitmap(width, height)
+            picture.Save(fileName, Imaging.ImageFormat.Jpeg)
+        End Using
+    End Sub
+
     Public Sub New(Optional folder As String = Nothing)
         Me.Folder = If(folder, NewFolder())
         Environment.CurrentDirectory = Me.Folder
