@@ -63,7 +63,7 @@ Public Class Scoreboard
         Loadboot()
     End Sub
 
-    Private Sub SetField(name As String, value As Object)
+    Public Sub SetField(name As String, value As Object)
         GetType(Form1).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Me, value)
     End Sub
 
