@@ -38,6 +38,17 @@ Public Class Scoreboard
         End Using
     End Sub
 
+    ''' <summary>The lines of shutdown.log once it holds count of them, or as it stands after five seconds.</summary>
+    Public Shared Function ShutdownLog(count As Integer) As String()
+        Dim deadline As Date = Date.Now.AddSeconds(5)
+        Dim lines As String() = {}
+        Do
+            If File.Exists("shutdown.log") Then lines = File.ReadAllLines("shutdown.log")
+            If lines.Length >= count OrElse deadline <= Date.Now Then Return lines
+            Thread.Sleep(50)
+        Loop
+    End Function
+
     Public Sub New(Optional folder As String = Nothing)
         Me.Folder = If(folder, NewFolder())
         Environment.CurrentDirectory = Me.Folder
