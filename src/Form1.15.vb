@@ -244,8 +244,9 @@ Partial Public Class Form1
                 eogbb = False
             End If
             eogcnt += 1
-            ' Ends after 21 ticks. Resetting eogbb makes the next flash start on red again.
-            If eogcnt > 20 Then
+            ' Ends after 22 ticks. That is an even count, so the last tick puts back the layout's
+            ' frame colour, and the next flash starts on red again.
+            If eogcnt > 21 Then
                 eogcnt = 0
                 eogbb = False
                 EOGT = False

@@ -430,7 +430,7 @@ Partial Public Class Form1
 
     End Sub
     Public Sub CmdLayer()
-        On Error Resume Next
+        On Error GoTo L0
         inbyte = SerialPort1.ReadByte()
         val1 = inbyte
         guiedit = val1
@@ -448,6 +448,7 @@ Partial Public Class Form1
                 Get_fromcmd()
 
         End Select
+L0:
         autosave = 15
     End Sub
 

@@ -346,36 +346,36 @@ Partial Public Class Form1
             CopyDir = 0
             If My.Computer.FileSystem.DirectoryExists(USBLOC & "0") Then
                 My.Computer.FileSystem.CopyDirectory(USBLOC & "0", SVILOC & "0", True)
+                If Err.Number = 0 Then CopyDir += 1 Else CopyErr += 1 : Err.Clear()
                 TX = "" : Sctx()
-                CopyDir += 1
             Else
                 CopyErr += 1
             End If
             If My.Computer.FileSystem.DirectoryExists(USBLOC & "1") Then
                 My.Computer.FileSystem.CopyDirectory(USBLOC & "1", SVILOC & "1", True)
+                If Err.Number = 0 Then CopyDir += 1 Else CopyErr += 1 : Err.Clear()
                 TX = "" : Sctx()
-                CopyDir += 1
             Else
                 CopyErr += 1
             End If
             If My.Computer.FileSystem.DirectoryExists(USBLOC & "2") Then
                 My.Computer.FileSystem.CopyDirectory(USBLOC & "2", SVILOC & "2", True)
+                If Err.Number = 0 Then CopyDir += 1 Else CopyErr += 1 : Err.Clear()
                 TX = "" : Sctx()
-                CopyDir += 1
             Else
                 CopyErr += 1
             End If
             If My.Computer.FileSystem.DirectoryExists(USBLOC & "3") Then
                 My.Computer.FileSystem.CopyDirectory(USBLOC & "3", SVILOC & "3", True)
+                If Err.Number = 0 Then CopyDir += 1 Else CopyErr += 1 : Err.Clear()
                 TX = "" : Sctx()
-                CopyDir += 1
             Else
                 CopyErr += 1
             End If
             If My.Computer.FileSystem.DirectoryExists(USBLOC & "4") Then
                 My.Computer.FileSystem.CopyDirectory(USBLOC & "4", SVILOC & "4", True)
+                If Err.Number = 0 Then CopyDir += 1 Else CopyErr += 1 : Err.Clear()
                 TX = "" : Sctx()
-                CopyDir += 1
             Else
                 CopyErr += 1
             End If
@@ -414,9 +414,9 @@ Partial Public Class Form1
                     If inbyte <> 13 Then cmd2 += Chr(inbyte)
                 End While
                 CopyErr = 0 : CopyDir = 0
+                On Error GoTo L0
                 Dim driveInfo1 As DriveInfo = My.Computer.FileSystem.GetDriveInfo(cmd2)
                 If driveInfo1.IsReady Then
-                    On Error GoTo L0
                     My.Computer.FileSystem.CopyDirectory(SVILOC, cmd2 + "\SVIBackup", True)
                     CopyDir += 1
                     On Error GoTo 0
@@ -448,7 +448,9 @@ L0:
                         On Error Resume Next
                         If My.Computer.FileSystem.DirectoryExists(cmd2 & "\SVIBackup") Then
                             My.Computer.FileSystem.CopyDirectory(cmd2 & "\SVIBackup", SVILOC, True)
-                            CopyDir += 1
+                            If Err.Number = 0 Then CopyDir += 1 Else CopyErr += 1
+                        Else
+                            CopyErr += 1
                         End If
                         On Error GoTo 0
                     Else

@@ -54,10 +54,11 @@ Partial Public Class Form1
         FileNum = FreeFile()
         FileOpen(FileNum, filename, OpenMode.Input)
         ' Set after FileOpen, so a missing file still raises. Errors while reading lines do not
-        ' stop the loop.
+        ' stop the loop; a line that cannot be read leaves its slot empty.
         On Error Resume Next
         For dd = 0 To 9
             For ee = 0 To CInt(GUI_Last)
+                rr = ""
                 rr = LineInput(FileNum)
                 If rr <> "" Then
                     ' A path starting with D:\ is moved under SVILOC. For example, "D:\pics\a.jpg"
@@ -417,10 +418,10 @@ Partial Public Class Form1
         textfont(7) = "Dabai"
         textfont(8) = "Calibri"
         textfont(9) = "Impact"
-        textfont(10) = "Lusid Console"
+        textfont(10) = "Lucida Console"
         textfont(11) = "Palatino linotype"
         textfont(12) = "Terminal"
-        textfont(13) = "Vardana"
+        textfont(13) = "Verdana"
         Save_textfonts()
     End Sub
 End Class

@@ -933,18 +933,18 @@ done:
     End Sub
     ''' <summary>
     ''' Shows or hides eight consecutive controls from each of eight start indices in layout vlay:
-    ''' 17 to 24, 94 to 101, 43 to 50, 68 to 75, 29 to 36, 107 to 114, 55 to 62 and 81 to 88. A
+    ''' 16 to 23, 94 to 101, 42 to 49, 68 to 75, 29 to 36, 107 to 114, 55 to 62 and 81 to 88. A
     ''' nonzero val2 shows them and zero hides them. The caller must set val2, since DrawGrid leaves
     ''' it holding the layout height. Only the gui_vis entries change here.
     ''' </summary>
     Public Sub ClearBot8()
         For aa = 0 To 7
-            'gui17 18 19 20 21 22 23 24
+            'gui16 17 18 19 20 21 22 23
             '     gui94 95 96 97 98 99 100 101
-            '  gui43 44 45 46 47 48 49 50
-            gui_vis(vlay, 17 + aa) = If(val2 <> 0, True, False)
+            '  gui42 43 44 45 46 47 48 49
+            gui_vis(vlay, 16 + aa) = If(val2 <> 0, True, False)
             gui_vis(vlay, 94 + aa) = If(val2 <> 0, True, False)
-            gui_vis(vlay, 43 + aa) = If(val2 <> 0, True, False)
+            gui_vis(vlay, 42 + aa) = If(val2 <> 0, True, False)
             gui_vis(vlay, 68 + aa) = If(val2 <> 0, True, False)
             'gui29-30-31-32-33-34-35-36 gui107-108-109-110-111-112-113-114
 

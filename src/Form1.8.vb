@@ -128,12 +128,11 @@ Partial Public Class Form1
 
         If Flags(vlay, 1) = 1 Then
             ' Pads each name to 12 characters so names line up on the right in a fixed-width font.
-            ' For example, "Ann" (length 3) gets 9 spaces. Names must be at most 12 characters,
-            ' because Space does not accept a negative count.
+            ' For example, "Ann" (length 3) gets 9 spaces. A longer name gets none.
             For aa = 1 To 13
                 bb = Len(TeamAPlayers(aa))
                 dd = Int(12 - bb)
-                TeamAp(aa) = Space(dd) + TeamAPlayers(aa)
+                TeamAp(aa) = Space(Math.Max(dd, 0)) + TeamAPlayers(aa)
             Next aa
         Else
             ' Flag values other than 1 copy names unchanged. Right alignment for values of 2 or
@@ -182,7 +181,7 @@ Partial Public Class Form1
             For aa = 1 To 13
                 bb = Len(TeamBPlayers(aa))
                 dd = Int(12 - bb)
-                TeamBp(aa) = Space(dd) + TeamBPlayers(aa)
+                TeamBp(aa) = Space(Math.Max(dd, 0)) + TeamBPlayers(aa)
             Next aa
         Else
             For aa = 1 To 13
