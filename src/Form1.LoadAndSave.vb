@@ -28,7 +28,7 @@ Partial Public Class Form1
         For dd = 0 To 9
             ' Items run 0 to GUI_Last per layout, so the file holds 10 * (GUI_Last + 1) lines.
             ' Changing GUI_Last between save and load shifts every value onto the wrong item.
-            For ee = 0 To CInt(GUI_Last)
+            For ee = 0 To GUI_Last
                 gui_recthick(dd, ee) = CInt(LineInput(FileNum))
             Next
         Next
@@ -42,7 +42,7 @@ Partial Public Class Form1
         For dd = 0 To 9
             ' Captions cover items 0 to 13 only, whatever GUI_Last is, matching Save_text.
             For ee = 0 To 13
-                gui_showtext(dd, ee) = CStr(LineInput(FileNum))
+                gui_showtext(dd, ee) = LineInput(FileNum)
             Next
         Next
         FileClose(FileNum)
@@ -57,7 +57,7 @@ Partial Public Class Form1
         ' stop the loop; a line that cannot be read leaves its slot empty.
         On Error Resume Next
         For dd = 0 To 9
-            For ee = 0 To CInt(GUI_Last)
+            For ee = 0 To GUI_Last
                 rr = ""
                 rr = LineInput(FileNum)
                 If rr <> "" Then
@@ -110,7 +110,7 @@ Partial Public Class Form1
         FileNum = FreeFile()
         FileOpen(FileNum, filename, OpenMode.Output)
         For dd = 0 To 9
-            For ee = 0 To CInt(GUI_Last)
+            For ee = 0 To GUI_Last
                 PrintLine(FileNum, gui_jpg(dd, ee))
             Next
         Next
@@ -136,7 +136,7 @@ Partial Public Class Form1
         FileNum = FreeFile()
         FileOpen(FileNum, filename, OpenMode.Output)
         For dd = 0 To 9
-            For ee = 0 To CInt(GUI_Last)
+            For ee = 0 To GUI_Last
                 PrintLine(FileNum, gui_FRcolr(dd, ee))
             Next
         Next
@@ -146,7 +146,7 @@ Partial Public Class Form1
         FileNum = FreeFile()
         FileOpen(FileNum, filename, OpenMode.Output)
         For dd = 0 To 9
-            For ee = 0 To CInt(GUI_Last)
+            For ee = 0 To GUI_Last
                 PrintLine(FileNum, gui_BKColr(dd, ee))
             Next
         Next
@@ -158,7 +158,7 @@ Partial Public Class Form1
         FileNum = FreeFile()
         FileOpen(FileNum, filename, OpenMode.Output)
         For dd = 0 To 9
-            For ee = 0 To CInt(GUI_Last)
+            For ee = 0 To GUI_Last
                 PrintLine(FileNum, gui_locx(dd, ee))
             Next
         Next
@@ -169,7 +169,7 @@ Partial Public Class Form1
         FileNum = FreeFile()
         FileOpen(FileNum, filename, OpenMode.Output)
         For dd = 0 To 9
-            For ee = 0 To CInt(GUI_Last)
+            For ee = 0 To GUI_Last
                 PrintLine(FileNum, gui_locy(dd, ee))
             Next
         Next
@@ -180,7 +180,7 @@ Partial Public Class Form1
         FileNum = FreeFile()
         FileOpen(FileNum, filename, OpenMode.Output)
         For dd = 0 To 9
-            For ee = 0 To CInt(GUI_Last)
+            For ee = 0 To GUI_Last
                 PrintLine(FileNum, gui_sizex(dd, ee))
             Next
         Next
@@ -191,7 +191,7 @@ Partial Public Class Form1
         FileNum = FreeFile()
         FileOpen(FileNum, filename, OpenMode.Output)
         For dd = 0 To 9
-            For ee = 0 To CInt(GUI_Last)
+            For ee = 0 To GUI_Last
                 PrintLine(FileNum, gui_sizey(dd, ee))
             Next
         Next
@@ -202,7 +202,7 @@ Partial Public Class Form1
         FileNum = FreeFile()
         FileOpen(FileNum, filename, OpenMode.Output)
         For dd = 0 To 9
-            For ee = 0 To CInt(GUI_Last)
+            For ee = 0 To GUI_Last
                 PrintLine(FileNum, gui_boarder(dd, ee))
             Next
         Next
@@ -213,7 +213,7 @@ Partial Public Class Form1
         FileNum = FreeFile()
         FileOpen(FileNum, filename, OpenMode.Output)
         For dd = 0 To 9
-            For ee = 0 To CInt(GUI_Last)
+            For ee = 0 To GUI_Last
 
                 PrintLine(FileNum, gui_vis(dd, ee))
             Next
@@ -225,7 +225,7 @@ Partial Public Class Form1
         FileNum = FreeFile()
         FileOpen(FileNum, filename, OpenMode.Output)
         For dd = 0 To 9
-            For ee = 0 To CInt(GUI_Last)
+            For ee = 0 To GUI_Last
                 PrintLine(FileNum, gui_Fontsize(dd, ee))
             Next
         Next
@@ -237,7 +237,7 @@ Partial Public Class Form1
         FileNum = FreeFile()
         FileOpen(FileNum, filename, OpenMode.Output)
         For dd = 0 To 9
-            For ee = 0 To CInt(GUI_Last)
+            For ee = 0 To GUI_Last
                 PrintLine(FileNum, Gui_Fontname(dd, ee))
             Next
         Next
@@ -248,7 +248,7 @@ Partial Public Class Form1
         FileNum = FreeFile()
         FileOpen(FileNum, filename, OpenMode.Output)
         For dd = 0 To 9
-            For ee = 0 To CInt(GUI_Last)
+            For ee = 0 To GUI_Last
                 PrintLine(FileNum, gui_fonttype(dd, ee))
             Next
         Next
@@ -296,7 +296,7 @@ Partial Public Class Form1
         FileNum = FreeFile()
         FileOpen(FileNum, filename, OpenMode.Output)
         For dd = 0 To 9
-            For ee = 0 To CInt(GUI_Last)
+            For ee = 0 To GUI_Last
                 PrintLine(FileNum, gui_recthick(dd, ee))
             Next
         Next
@@ -325,14 +325,14 @@ Partial Public Class Form1
         For dd = 0 To 9
             ' Every item starts at 5,5, so all items are stacked in the top-left corner.
             xx = 5
-            For ee = 0 To CInt(GUI_Last)
+            For ee = 0 To GUI_Last
                 gui_locx(dd, ee) = xx
             Next
         Next
         Save_locx()
         For dd = 0 To 9
             xx = 5
-            For ee = 0 To CInt(GUI_Last)
+            For ee = 0 To GUI_Last
                 gui_locy(dd, ee) = xx
             Next
         Next
@@ -341,7 +341,7 @@ Partial Public Class Form1
             xx = 50
             ' Starts at 1 because item 0 gets its own size after the loop: 1300 wide here and 700
             ' high below, against 50 by 20 for the rest.
-            For ee = 1 To CInt(GUI_Last)
+            For ee = 1 To GUI_Last
                 gui_sizex(dd, ee) = xx
             Next
             gui_sizex(dd, 0) = 1300
@@ -350,7 +350,7 @@ Partial Public Class Form1
 
         For dd = 0 To 9
             xx = 20
-            For ee = 1 To CInt(GUI_Last)
+            For ee = 1 To GUI_Last
                 gui_sizey(dd, ee) = xx
             Next
             gui_sizey(dd, 0) = 700
@@ -361,7 +361,7 @@ Partial Public Class Form1
             ' xx is an Integer, and assigning -1 to a Boolean gives True, so every item starts
             ' with a border and, below, visible.
             xx = -1
-            For ee = 0 To CInt(GUI_Last)
+            For ee = 0 To GUI_Last
                 gui_boarder(dd, ee) = xx
             Next
         Next
@@ -369,7 +369,7 @@ Partial Public Class Form1
 
         For dd = 0 To 9
             xx = 5
-            For ee = 0 To CInt(GUI_Last)
+            For ee = 0 To GUI_Last
                 gui_recthick(dd, ee) = xx
             Next
         Next
@@ -377,21 +377,21 @@ Partial Public Class Form1
 
         For dd = 0 To 9
             xx = -1
-            For ee = 0 To CInt(GUI_Last)
+            For ee = 0 To GUI_Last
                 gui_vis(dd, ee) = xx
             Next
         Next
         Save_vis()
         For dd = 0 To 9
             xx = 20
-            For ee = 0 To CInt(GUI_Last)
+            For ee = 0 To GUI_Last
                 gui_Fontsize(dd, ee) = xx
             Next
         Next
         Save_fontSize()
         For dd = 0 To 9
             xx = 1
-            For ee = 0 To CInt(GUI_Last)
+            For ee = 0 To GUI_Last
                 Gui_Fontname(dd, ee) = "ARIAL"
             Next
         Next
@@ -399,7 +399,7 @@ Partial Public Class Form1
 
         For dd = 0 To 9
             xx = 1
-            For ee = 0 To CInt(GUI_Last)
+            For ee = 0 To GUI_Last
                 gui_fonttype(dd, ee) = xx
             Next
         Next
