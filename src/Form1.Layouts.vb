@@ -38,66 +38,41 @@ Partial Public Class Form1
             Exit Sub
         End If
         For dd = 1 To GUI_Last
-            val3 = 10
-            gui_locx(vlay, dd) = val3
-            val3 = 10
-            gui_locy(vlay, dd) = val3
-            val3 = 50
-            gui_sizex(vlay, dd) = val3
-            val3 = 50
-            gui_sizey(vlay, dd) = val3
-            val3 = False
-            gui_vis(vlay, dd) = val3
-            val3 = False
-            gui_boarder(vlay, dd) = val3
-            val3 = 0
-            gui_frRed(vlay, dd) = val3
-            val3 = 0
-            gui_frGreen(vlay, dd) = val3
-            val3 = 0
-            gui_frBlue(vlay, dd) = val3
-            val3 = 0
-            gui_bkRed(vlay, dd) = val3
-            val3 = 0
-            gui_bkGreen(vlay, dd) = val3
-            val3 = 0
-            gui_bkBlue(vlay, dd) = val3
-            val3 = 0
-            gui_BKColr(vlay, dd) = val3
-            val3 = 0
-            gui_FRcolr(vlay, dd) = val3
-            val3 = 20
-            gui_Fontsize(vlay, dd) = val3
-            cmd2 = "1"
-            Gui_Fontname(vlay, dd) = cmd2
-            cmd2 = ""
-            gui_jpg(vlay, dd) = cmd2
-            val3 = CInt("1")
-            gui_fonttype(vlay, dd) = val3
+            gui_locx(vlay, dd) = 10
+            gui_locy(vlay, dd) = 10
+            gui_sizex(vlay, dd) = 50
+            gui_sizey(vlay, dd) = 50
+            gui_vis(vlay, dd) = False
+            gui_boarder(vlay, dd) = False
+            gui_frRed(vlay, dd) = 0
+            gui_frGreen(vlay, dd) = 0
+            gui_frBlue(vlay, dd) = 0
+            gui_bkRed(vlay, dd) = 0
+            gui_bkGreen(vlay, dd) = 0
+            gui_bkBlue(vlay, dd) = 0
+            gui_BKColr(vlay, dd) = 0
+            gui_FRcolr(vlay, dd) = 0
+            gui_Fontsize(vlay, dd) = 20
+            Gui_Fontname(vlay, dd) = "1"
+            gui_jpg(vlay, dd) = ""
+            gui_fonttype(vlay, dd) = 1
         Next
         For dd = 0 To 13
-            cmd2 = ""
-            gui_showtext(vlay, dd) = cmd2
+            gui_showtext(vlay, dd) = ""
         Next dd
         For dd = 0 To 9
-            val3 = 5
-            gui_recthick(vlay, dd) = val3
+            gui_recthick(vlay, dd) = 5
         Next dd
 
         For dd = 0 To 15
-            val3 = 0
-            Flags(vlay, dd) = val3
+            Flags(vlay, dd) = 0
         Next dd
 
-        val3 = 0
-        APlayerColr(vlay, 1) = val3
-        val3 = 0
-        APlayerColr(vlay, 2) = val3
+        APlayerColr(vlay, 1) = 0
+        APlayerColr(vlay, 2) = 0
 
-        val3 = 0
-        BPlayerColr(vlay, 1) = val3
-        val3 = 0
-        BPlayerColr(vlay, 2) = val3
+        BPlayerColr(vlay, 1) = 0
+        BPlayerColr(vlay, 2) = 0
 
         autosave = 15
 
@@ -320,63 +295,38 @@ L1:
             Exit Sub
         End If
         For dd = 0 To GUI_Last
-            val3 = gui_locx(vlay, dd)
-            gui_locx(val2, dd) = val3
-            val3 = gui_locy(vlay, dd)
-            gui_locy(val2, dd) = val3
-            val3 = gui_sizex(vlay, dd)
-            gui_sizex(val2, dd) = val3
-            val3 = gui_sizey(vlay, dd)
-            gui_sizey(val2, dd) = val3
-            val3 = gui_vis(vlay, dd)
-            gui_vis(val2, dd) = val3
-            val3 = gui_boarder(vlay, dd)
-            gui_boarder(val2, dd) = val3
-            val3 = gui_frRed(vlay, dd)
-            gui_frRed(val2, dd) = val3
-            val3 = gui_frGreen(vlay, dd)
-            gui_frGreen(val2, dd) = val3
-            val3 = gui_frBlue(vlay, dd)
-            gui_frBlue(val2, dd) = val3
-            val3 = gui_bkRed(vlay, dd)
-            gui_bkRed(val2, dd) = val3
-            val3 = gui_bkGreen(vlay, dd)
-            gui_bkGreen(val2, dd) = val3
-            val3 = gui_bkBlue(vlay, dd)
-            gui_bkBlue(val2, dd) = val3
-            val3 = gui_BKColr(vlay, dd)
-            gui_BKColr(val2, dd) = val3
-            val3 = gui_FRcolr(vlay, dd)
-            gui_FRcolr(val2, dd) = val3
-            val3 = gui_Fontsize(vlay, dd)
-            gui_Fontsize(val2, dd) = val3
-            cmd2 = Gui_Fontname(vlay, dd)
-            Gui_Fontname(val2, dd) = cmd2
-            cmd2 = gui_jpg(vlay, dd)
-            gui_jpg(val2, dd) = cmd2
-            val3 = gui_fonttype(vlay, dd)
-            gui_fonttype(val2, dd) = val3
+            gui_locx(val2, dd) = gui_locx(vlay, dd)
+            gui_locy(val2, dd) = gui_locy(vlay, dd)
+            gui_sizex(val2, dd) = gui_sizex(vlay, dd)
+            gui_sizey(val2, dd) = gui_sizey(vlay, dd)
+            gui_vis(val2, dd) = gui_vis(vlay, dd)
+            gui_boarder(val2, dd) = gui_boarder(vlay, dd)
+            gui_frRed(val2, dd) = gui_frRed(vlay, dd)
+            gui_frGreen(val2, dd) = gui_frGreen(vlay, dd)
+            gui_frBlue(val2, dd) = gui_frBlue(vlay, dd)
+            gui_bkRed(val2, dd) = gui_bkRed(vlay, dd)
+            gui_bkGreen(val2, dd) = gui_bkGreen(vlay, dd)
+            gui_bkBlue(val2, dd) = gui_bkBlue(vlay, dd)
+            gui_BKColr(val2, dd) = gui_BKColr(vlay, dd)
+            gui_FRcolr(val2, dd) = gui_FRcolr(vlay, dd)
+            gui_Fontsize(val2, dd) = gui_Fontsize(vlay, dd)
+            Gui_Fontname(val2, dd) = Gui_Fontname(vlay, dd)
+            gui_jpg(val2, dd) = gui_jpg(vlay, dd)
+            gui_fonttype(val2, dd) = gui_fonttype(vlay, dd)
         Next dd
         For dd = 0 To 13
-            cmd2 = gui_showtext(vlay, dd)
-            gui_showtext(val2, dd) = cmd2
+            gui_showtext(val2, dd) = gui_showtext(vlay, dd)
         Next dd
         For dd = 0 To 9
-            val3 = gui_recthick(vlay, dd)
-            gui_recthick(val2, dd) = val3
+            gui_recthick(val2, dd) = gui_recthick(vlay, dd)
         Next dd
         For dd = 0 To 15
-            val3 = Flags(vlay, dd)
-            Flags(val2, dd) = val3
+            Flags(val2, dd) = Flags(vlay, dd)
         Next dd
-        val3 = APlayerColr(vlay, 1)
-        APlayerColr(val2, 1) = val3
-        val3 = APlayerColr(vlay, 2)
-        APlayerColr(val2, 2) = val3
-        val3 = BPlayerColr(vlay, 1)
-        BPlayerColr(val2, 1) = val3
-        val3 = BPlayerColr(vlay, 2)
-        BPlayerColr(val2, 2) = val3
+        APlayerColr(val2, 1) = APlayerColr(vlay, 1)
+        APlayerColr(val2, 2) = APlayerColr(vlay, 2)
+        BPlayerColr(val2, 1) = BPlayerColr(vlay, 1)
+        BPlayerColr(val2, 2) = BPlayerColr(vlay, 2)
 
     End Sub
     Public Sub Set_xGap()

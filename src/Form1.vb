@@ -122,21 +122,15 @@ Partial Public Class Form1
                 If inbyte = 29 Then
 
                     inbyte = SerialPort1.ReadByte 'get length
-                    Dim XX As Integer = inbyte
                     inbyte = SerialPort1.ReadByte
 
 
                     inbyte = inbyte And &H90
                     If inbyte = &H90 Then
                         inbyte = SerialPort1.ReadByte
-                        Dim Dvc As Integer = inbyte
                         inbyte = SerialPort1.ReadByte
 
-                        Dim Bef As Integer = inbyte
-
-                        Bef = Bef And &H80
-
-                        If Bef = &H80 Then
+                        If (inbyte And &H80) = &H80 Then
                             inbyte = SerialPort1.ReadByte 'address
                             ' From here on, an error inside a handler leaves DoUpdate and is
                             ' swallowed by the Invoke Try in the DataReceived handler. Earlier
