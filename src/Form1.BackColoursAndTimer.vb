@@ -162,9 +162,9 @@ Partial Public Class Form1
             ' TTicks keeps growing.
             If TTicks > g_flag(5) * 4 Then
                 vlay = g_flag(20)
-                ' vlay must be set before set_layout runs, because set_layout works from the
+                ' vlay must be set before Set_layout runs, because Set_layout works from the
                 ' current vlay.
-                Call set_layout()
+                Call Set_layout()
                 bootFlag = True
             End If
         End If
@@ -199,7 +199,7 @@ Partial Public Class Form1
                         Afouls(cntr) = AFoulsIn(cntr)
                         AFoulsF(cntr) = 0
                         val1 = cntr + 36
-                        val5 = info2
+                        val5 = PlayerFoulsColr
                         ConvertFr()
                     End If
                 Next
@@ -223,7 +223,7 @@ Partial Public Class Form1
                         Bfouls(cntr) = BfoulsIn(cntr)
                         BfoulsF(cntr) = 0
                         val1 = cntr + 49
-                        val5 = info2
+                        val5 = PlayerFoulsColr
                         ConvertFr()
                     End If
                 Next
@@ -281,7 +281,7 @@ Partial Public Class Form1
         If autosave > 0 And g_flag(7) = 0 Then
             autosave -= 1
             If autosave = 0 Then
-                Call save_layout()
+                Call Save_layout()
 
             End If
         End If

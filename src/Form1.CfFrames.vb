@@ -20,9 +20,9 @@ Partial Public Class Form1
     Dim inbyte As String
     Dim TeamAlogo As String
     Dim TeamBlogo As String
-    Dim info1 As Integer
-    Dim info2 As Integer
-    Dim info3 As Integer
+    Dim PlayerNoColr As Integer
+    Dim PlayerFoulsColr As Integer
+    Dim PlayerPointsColr As Integer
     Dim val1 As Integer
     Dim val2 As Integer
     Dim val3 As Integer
@@ -44,11 +44,11 @@ Partial Public Class Form1
         Select Case inbyte
 
             Case 7
-                GetAddr1()
+                GetAddr7()
             Case 8
-                Getaddr2()
+                GetAddr8()
             Case 9
-                Getaddr3()
+                GetAddr9()
             Case 4
                 GetAddr4()
         End Select
@@ -74,7 +74,7 @@ Partial Public Class Form1
             gui129.Text = ""
         End If
     End Sub
-    Public Sub GetAddr1() 'address 7
+    Public Sub GetAddr7()
 
         inbyte = SerialPort1.ReadByte()
         Select Case inbyte
@@ -91,7 +91,7 @@ Partial Public Class Form1
                 GetAPoints()
         End Select
     End Sub
-    Public Sub Getaddr2() 'address 8
+    Public Sub GetAddr8()
         inbyte = SerialPort1.ReadByte()
         Select Case inbyte
             Case 139
@@ -106,7 +106,7 @@ Partial Public Class Form1
                 GetBPoints()
         End Select
     End Sub
-    Public Sub Getaddr3() 'address 9
+    Public Sub GetAddr9()
         inbyte = SerialPort1.ReadByte()
         Select Case inbyte
             Case 164
@@ -224,11 +224,11 @@ Partial Public Class Form1
         inbyte = SerialPort1.ReadByte()
         val5 = inbyte
         inbyte = SerialPort1.ReadByte()
-        info1 = inbyte
+        PlayerNoColr = inbyte
         inbyte = SerialPort1.ReadByte()
-        info2 = inbyte
+        PlayerFoulsColr = inbyte
         inbyte = SerialPort1.ReadByte()
-        info3 = inbyte
+        PlayerPointsColr = inbyte
         If Flags(vlay, 15) = 0 Then Set_Team_colours()
         If Flags(vlay, 15) = 0 Then Set_team_Logo2()
         Set_PnPfPpColr()

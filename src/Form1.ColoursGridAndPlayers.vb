@@ -122,24 +122,25 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Gives each of three blocks of 26 controls one foreground palette index, in layout vlay only:
-    ''' 11 to 36 take info1, 37 to 62 take info2 and 63 to 88 take info3. Each loop stops once dd
-    ''' passes its upper bound, so the blocks neither overlap nor leave gaps.
+    ''' 11 to 36 take PlayerNoColr, 37 to 62 take PlayerFoulsColr and 63 to 88 take
+    ''' PlayerPointsColr. Each loop stops once dd passes its upper bound, so the blocks neither
+    ''' overlap nor leave gaps.
     ''' </summary>
     Public Sub Set_PnPfPpColr()
 
         dd = 11
         Do
-            gui_FRcolr(vlay, dd) = info1
+            gui_FRcolr(vlay, dd) = PlayerNoColr
             dd += 1
         Loop Until dd > 36
         dd = 37
         Do
-            gui_FRcolr(vlay, dd) = info2
+            gui_FRcolr(vlay, dd) = PlayerFoulsColr
             dd += 1
         Loop Until dd > 62
         dd = 63
         Do
-            gui_FRcolr(vlay, dd) = info3
+            gui_FRcolr(vlay, dd) = PlayerPointsColr
             dd += 1
         Loop Until dd > 88
         ' Rebuilds RGB for all ten layouts, not just vlay, so pending index changes in other

@@ -465,7 +465,7 @@ L1:
         Load_text()
         Convertall()
         Load_jpg()
-        Load__playercolours()
+        Load_playerColours()
 
     End Sub
     Public Sub Save_layout()

@@ -78,7 +78,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Public Sub Load__playercolours()
+    Public Sub Load_playerColours()
         filename = "PlayerColr.txt"
         FileNum = FreeFile()
         FileOpen(FileNum, filename, OpenMode.Input)

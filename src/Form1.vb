@@ -102,11 +102,11 @@ Partial Public Class Form1
         ' Write errors are ignored, so a closed or failing port drops the command without notice.
         On Error Resume Next
         aa = Len(TX) + 4
-        TX = Chr(&H7F) + Chr(&H1D) + Chr(aa) + Chr(Device) + Chr(CC20_adddr_Hi) + Chr(CC20_addr_Lo) + TX
+        TX = Chr(&H7F) + Chr(&H1D) + Chr(aa) + Chr(Device) + Chr(CC20_addr_Hi) + Chr(CC20_addr_Lo) + TX
         SerialPort1.WriteLine(TX)
         On Error GoTo 0
     End Sub
-    Dim CC20_adddr_Hi As Integer = 0
+    Dim CC20_addr_Hi As Integer = 0
     Dim CC20_addr_Lo As Integer = 1
     Dim Device As Integer = &H40
     ''' <summary>
