@@ -131,7 +131,7 @@ Partial Public Class Form1
             ' For example, "Ann" (length 3) gets 9 spaces. A longer name gets none.
             For aa = 1 To 13
                 bb = Len(TeamAPlayers(aa))
-                dd = Int(12 - bb)
+                dd = 12 - bb
                 TeamAp(aa) = Space(Math.Max(dd, 0)) + TeamAPlayers(aa)
             Next aa
         Else
@@ -180,7 +180,7 @@ Partial Public Class Form1
         If Flags(vlay, 2) = 1 Then
             For aa = 1 To 13
                 bb = Len(TeamBPlayers(aa))
-                dd = Int(12 - bb)
+                dd = 12 - bb
                 TeamBp(aa) = Space(Math.Max(dd, 0)) + TeamBPlayers(aa)
             Next aa
         Else
